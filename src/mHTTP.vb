@@ -15,8 +15,7 @@ Module mHTTP
 
         Try
 
-            Dim iid As New Guid("88D96A0B-F192-11D4-A65F-0040963251E5")
-            xmlHTTP = Activator.CreateInstance(Type.GetTypeFromCLSID(iid))
+            xmlHTTP = New MSXML2.ServerXMLHTTP60
             With xmlHTTP
                 .setTimeouts(ProgParams.Mx_DBID_ResolveTimeout, _
                              ProgParams.Mx_DBID_ConnectTimeout, _
@@ -37,8 +36,7 @@ Module mHTTP
 
             End With
             If xmlHTTP.status = 200 Then
-                Dim xlguid As New Guid("88D96A05-F192-11D4-A65F-0040963251E5")
-                xmlDoc = Activator.CreateInstance(Type.GetTypeFromCLSID(xlguid))
+                xmlDoc = New MSXML2.DOMDocument60
                 If xmlDoc.loadXML(xmlHTTP.responseText) = False Then
                     ltResult = "ERROR: HTTP_Post - Response Text: -" & vbCrLf & xmlHTTP.responseText
                 End If

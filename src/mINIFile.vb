@@ -1,20 +1,4 @@
 Module mINIFile
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" _
-Alias "WritePrivateProfileStringW" _
-(ByVal lpApplicationName As String, _
-ByVal lpKeyName As String, _
-ByVal lpString As String, _
-ByVal lpFileName As String) As Int32
-
-    Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" _
-Alias "GetPrivateProfileStringW" _
-(ByVal lpApplicationName As String, _
-ByVal lpKeyName As String, _
-ByVal lpDefault As String, _
-ByVal lpReturnedString As String, _
-ByVal nSize As Int32, _
-ByVal lpFileName As String) As Int32
-
     Public Function INIFile_Read(ByVal ltINIFileName As String, _
                                  ByVal ltSection As String, _
                                  ByVal ltParamName As String, _
