@@ -45,6 +45,7 @@ Public Class fMainMenu
             ' the call.
             GetFileName.FileName = "BPM.ini"
             GetFileName.FileNamePath = ProgParams.App_Path + "BPM.ini"
+            GetFileName.FilePath = ProgParams.App_Path
 
             Call INI_Arrays_Read()
 
@@ -115,7 +116,7 @@ Public Class fMainMenu
         Try ' to Copy the Text from the Clipboard to the App.
             ' Only plain text is accepted. Other clipboard contents show a message and leave the
             ' Post XML unchanged.
-            If ltClipboardData.GetDataPresent(DataFormats.Text) Then
+            If ltClipboardData IsNot Nothing AndAlso ltClipboardData.GetDataPresent(DataFormats.Text) Then
                 rtbPost_XML.Text = CStr(ltClipboardData.GetData(DataFormats.Text))
 
                 Call CALSARIX_XML_Format_Text_Colour()

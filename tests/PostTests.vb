@@ -88,18 +88,64 @@ Public Class PostTests
     End Sub
 
     <Fact>
-    Public Sub Delete_Removes_The_Record()
-        Setup_Prog_Params()
-        ProgParams.Mx_DBID_Authentication = "None"
-        Dim ltRecord As String = "Set><LOCATIONS><LOCATION>DEL01</LOCATION><SITEID>OPS</SITEID></LOCATIONS></MXRBDL_3000Set>"
-        Dim ltQuery As String = "<QueryMXRBDL_3000><MXRBDL_3000Query><WHERE>LOCATION = 'DEL01'</WHERE></MXRBDL_3000Query></QueryMXRBDL_3000>"
+    Public Sub Delete_Asks_First_And_Removes_The_Record()
+        Using loForm As fMainMenu = Open_Form("secret")
+            loForm.mnuOptions_XMLSample_BDL_Sync_Locations.PerformClick()
+            loForm.cmdPost_Post.PerformClick()
 
-        HTTP_Post("Sync", "<SyncMXRBDL_3000><MXRBDL_3000" & ltRecord & "</SyncMXRBDL_3000>", mtURL, "MXRBDL_3000")
-        Assert.Contains("rsTotal=""1""", HTTP_Post("Query", ltQuery, mtURL, "MXRBDL_3000"))
+            loForm.mnuOptions_XMLSample_BDL_Delete.PerformClick()
+            Dim loCaptions As List(Of String) = Answer_Next_Dialog("No")
+            loForm.cmdPost_Post.PerformClick()
+            Assert.Equal({"Action Validation: Delete"}, loCaptions)
+            Assert.Equal("", loForm.rtbResp_XML.Text)
+            loForm.mnuOptions_XMLSample_BDL_Query_Locations.PerformClick()
+            loForm.cmdPost_Post.PerformClick()
+            Assert.Equal("1", loForm.lblResp_rsTotal.Text)
 
-        Dim ltReply As String = HTTP_Post("Delete", "<DeleteMXRBDL_3000><MXRBDL_3000" & ltRecord & "</DeleteMXRBDL_3000>", mtURL, "MXRBDL_3000")
-        Assert.Contains("<DeleteMXRBDL_3000Response", ltReply)
-        Assert.Contains("rsTotal=""0""", HTTP_Post("Query", ltQuery, mtURL, "MXRBDL_3000"))
+            loForm.mnuOptions_XMLSample_BDL_Delete.PerformClick()
+            Answer_Next_Dialog("Yes")
+            loForm.cmdPost_Post.PerformClick()
+            Assert.Contains("<DeleteMXRBDL_3000Response", loForm.rtbResp_XML.Text)
+            loForm.mnuOptions_XMLSample_BDL_Query_Locations.PerformClick()
+            loForm.cmdPost_Post.PerformClick()
+            Assert.Equal("0", loForm.lblResp_rsTotal.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_Missing_Sign_In_Action_Or_OS_ID_Is_Reported_And_Nothing_Is_Sent()
+        Using loForm As fMainMenu = Open_Form("")
+            Dim loCaptions As List(Of String)
+            For Each ltCase As String() In {New String() {"mxintadm", "<QueryMXASSET a=""1"">", "No User Password", ""},
+                                            New String() {"", "<QueryMXASSET a=""1"">", "No User Name", ""},
+                                            New String() {"None", "<Fetch a=""1"">", "ERROR", ""},
+                                            New String() {"None", "<Create a=""1"">", "ERROR", "Create"}}
+                If ltCase(0) = "None" Then loForm.mnuOptions_Authentication_None.PerformClick() Else loForm.txbUserID.Text = ltCase(0)
+                loForm.rtbPost_XML.Text = ltCase(1)
+                loCaptions = Answer_Next_Dialog("OK")
+                loForm.cmdPost_Post.PerformClick()
+                Assert.Equal({ltCase(2)}, loCaptions)
+                Assert.Equal(ltCase(3), loForm.lblPost_Action.Text)
+                Assert.Equal("", loForm.rtbResp_XML.Text)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Test_Connection_Reports_Success_Or_Failure()
+        Using loForm As fMainMenu = Open_Form("")
+            ' The test posts with the sign-in of the last Post; None sends none.
+            loForm.mnuOptions_Authentication_None.PerformClick()
+            Dim loCaptions As List(Of String) = Answer_Next_Dialog("OK")
+            loForm.cmdPost_TestConn.PerformClick()
+            Assert.Equal({"Test Connection"}, loCaptions)
+            Assert.Equal("", loForm.rtbResp_XML.Text)
+
+            loForm.txbDB_URL.Text = "http://127.0.0.1:1/meaweb/os/"
+            Answer_Next_Dialog("OK")
+            loForm.cmdPost_TestConn.PerformClick()
+            Assert.StartsWith("ERROR: System.Net.WebException", loForm.rtbResp_XML.Text)
+        End Using
     End Sub
 
     <Fact>

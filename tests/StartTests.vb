@@ -9,6 +9,7 @@ Public Class StartTests
             loForm.Show()
 
             Assert.Equal("BRAID Post Master - (BPM) - BPM", loForm.Text)
+            Assert.Equal(ProgParams.App_Path & "Log_Files", ProgParams.Log_Path)
             Assert.Equal(New Object() {"Local"}, loForm.cmbDB_Name.Items.Cast(Of Object)().ToArray())
 
             loForm.cmbDB_Name.SelectedIndex = 0
