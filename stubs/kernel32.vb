@@ -17,7 +17,7 @@ Module kernel32
         Dim ltValue As String = If(lpDefault, "")
         If IO.File.Exists(lpFileName) Then
             Dim ltLines() As String = IO.File.ReadAllLines(lpFileName)
-            Dim liKey As Integer = INI_Find_Key(ltLines, lpApplicationName, lpKeyName)
+            Dim liKey As Integer = INI_Find_Key(ltLines, INI_Find_Section(ltLines, lpApplicationName), lpKeyName)
             If liKey >= 0 Then ltValue = ltLines(liKey).Substring(ltLines(liKey).IndexOf("="c) + 1).Trim()
         End If
         If ltValue.Length > nSize - 1 Then ltValue = ltValue.Substring(0, Math.Max(nSize - 1, 0))
@@ -37,8 +37,8 @@ Module kernel32
             Dim loLines As New List(Of String)
             If IO.File.Exists(lpFileName) Then loLines.AddRange(IO.File.ReadAllLines(lpFileName))
             Dim ltEntry As String = lpKeyName & "=" & lpString
-            Dim liKey As Integer = INI_Find_Key(loLines.ToArray(), lpApplicationName, lpKeyName)
-            Dim liSection As Integer = INI_Find_Section(loLines.ToArray(), lpApplicationName)
+            Dim liSection As Integer = INI_Find_Section(loLines, lpApplicationName)
+            Dim liKey As Integer = INI_Find_Key(loLines, liSection, lpKeyName)
             If liKey >= 0 Then
                 loLines(liKey) = ltEntry
             ElseIf liSection >= 0 Then
@@ -65,18 +65,17 @@ Module kernel32
         Return ltLine.StartsWith("[") AndAlso ltLine.EndsWith("]")
     End Function
 
-    Private Function INI_Find_Section(ByVal ltLines() As String, ByVal ltSection As String) As Integer
-        For liLine As Integer = 0 To ltLines.Length - 1
+    Private Function INI_Find_Section(ByVal ltLines As IList(Of String), ByVal ltSection As String) As Integer
+        For liLine As Integer = 0 To ltLines.Count - 1
             If INI_Is_Section(ltLines(liLine)) AndAlso _
                String.Equals(ltLines(liLine).Trim().Trim("["c, "]"c).Trim(), ltSection, StringComparison.OrdinalIgnoreCase) Then Return liLine
         Next
         Return -1
     End Function
 
-    Private Function INI_Find_Key(ByVal ltLines() As String, ByVal ltSection As String, ByVal ltKey As String) As Integer
-        Dim liSection As Integer = INI_Find_Section(ltLines, ltSection)
+    Private Function INI_Find_Key(ByVal ltLines As IList(Of String), ByVal liSection As Integer, ByVal ltKey As String) As Integer
         If liSection < 0 Then Return -1
-        For liLine As Integer = liSection + 1 To ltLines.Length - 1
+        For liLine As Integer = liSection + 1 To ltLines.Count - 1
             If INI_Is_Section(ltLines(liLine)) Then Exit For
             Dim liEquals As Integer = ltLines(liLine).IndexOf("="c)
             If liEquals > 0 AndAlso _
