@@ -388,6 +388,7 @@ Public Class fMainMenu
                                                 .Refresh()
                                             End With
 
+                                            ltText = ""
                                             liPosStart = ltResponse.IndexOf(ltRecTotal)
 
                                             If liPosStart > 0 Then
@@ -402,6 +403,7 @@ Public Class fMainMenu
                                                 .Refresh()
                                             End With
 
+                                            ltText = ""
                                             liPosStart = ltResponse.IndexOf(ltRecCount)
 
                                             If liPosStart > 0 Then
@@ -516,6 +518,7 @@ Public Class fMainMenu
                     Call CALSARIX_Set_rtbPost_XML_TextChanged()
                 End If
             Catch ex As Exception
+                mbForm_Updating = False
                 ProgParams.App_Error_Msg = ex.Message
                 Write_Log_Batch(STMsg.ERROR_ERROR + ControlChars.NewLine + ProgParams.App_Error_Msg)
             End Try
@@ -543,6 +546,7 @@ Public Class fMainMenu
                     mbForm_Updating = False
                 End If
             Catch ex As Exception
+                mbForm_Updating = False
                 ProgParams.App_Error_Msg = ex.Message
                 Write_Log_Batch(STMsg.ERROR_ERROR + ControlChars.NewLine + ProgParams.App_Error_Msg)
             End Try
@@ -607,7 +611,7 @@ Public Class fMainMenu
         Call CALSARIX_Cmd_Post_Enable_Disable()
 
         'Use the XML Data to determine if the Copy Button should be turned on
-        If rtbResp_XML.TextLength = 0 And rtbResp_XML.Rtf.Length = 0 Then
+        If rtbPost_XML.TextLength = 0 Then
             With cmdPost_Copy
                 .Enabled = False
                 .Visible = False

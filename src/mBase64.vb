@@ -20,7 +20,7 @@ Module mBase64
         Dim ltASCII_Text As String = ""
         Try
             Dim ascii As Byte() = Convert.FromBase64String(ltInput_Text)
-            ltASCII_Text = System.Text.Encoding.ASCII.GetString(ascii)
+            ltASCII_Text = System.Text.Encoding.UTF8.GetString(ascii)
 
         Catch ex As Exception
 

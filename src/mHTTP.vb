@@ -49,7 +49,7 @@ Module mHTTP
                     If xmlDoc.childNodes(1).nodeName <> ltMxAction & ltTMPL_Object_ID & "Response" Then ltResult = "ERROR: HTTP_Post - Invalid Response."
 
                 Catch ex As Exception
-                    ltResult = "ERROR: Unable to connect to Maximo."
+                    If ltResult.Length = 0 Then ltResult = "ERROR: HTTP_Post - Invalid Response."
                 End Try
 
                 ' The response text is returned only when no check above set an error text.

@@ -98,8 +98,8 @@ Module mLog_Files
     ''' dropped.
     ''' </summary>
     Public Sub CALSARIX_Write_to_Log(ByVal ltMsg As String)
+        Dim fileNum As Integer = 0
         Try
-            Dim fileNum As Integer = 0
             If IO.Directory.Exists(ProgParams.Log_Path) = False Then
                 System.IO.Directory.CreateDirectory(ProgParams.Log_Path)
             End If
@@ -131,6 +131,7 @@ Module mLog_Files
                 FileClose(fileNum)
             End If
         Catch ex As Exception
+            If fileNum > 0 Then FileClose(fileNum)
         End Try
     End Sub
 

@@ -86,7 +86,7 @@ Module mRTB_XML
                             Exit Select
                         Case 1 ' node start
                             If Char.IsWhiteSpace(ltCurStr, liCurQuotePos) Then
-                                objRTB.Select(liNodeStart + liStartIdx, liCurQuotePos - liNodeStart + 1)
+                                objRTB.Select(liNodeStart + liStartIdx + 1, liCurQuotePos - liNodeStart)
                                 objRTB.SelectionColor = objColour_HC_NODE
                                 liFormatState = 2
                             End If
@@ -99,7 +99,7 @@ Module mRTB_XML
                             Exit Select
                         Case 3 ' tag end
                             If Char.IsWhiteSpace(ltCurStr, liCurQuotePos) OrElse ltCurStr(liCurQuotePos) = "="c Then
-                                objRTB.Select(liAttributeStart + liStartIdx, liCurQuotePos - liAttributeStart + 1)
+                                objRTB.Select(liAttributeStart + liStartIdx + 1, liCurQuotePos - liAttributeStart)
                                 objRTB.SelectionColor = objColour_HC_ATTRIBUTE
                                 liFormatState = 4
                             End If

@@ -4,7 +4,7 @@ Module mRoutines
         Try
             Dim lsLoadTime As TimeSpan = ldLoad_End.Subtract(ldLoad_Start)
             ' The format is H:mm:ss with unpadded hours, e.g. 1h 5m 3s gives "1:05:03".
-            ltLoadTime = lsLoadTime.Hours & ":" & Format(lsLoadTime.Minutes, "00") & ":" & Format(lsLoadTime.Seconds, "00")
+            ltLoadTime = Fix(lsLoadTime.TotalHours) & ":" & Format(lsLoadTime.Minutes, "00") & ":" & Format(lsLoadTime.Seconds, "00")
         Catch ex As Exception
             ltLoadTime = ""
         Finally

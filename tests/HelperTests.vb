@@ -41,6 +41,7 @@ Public Class HelperTests
         Assert.Equal("bXhpbnRhZG06c2VjcmV0", Encode64("mxintadm:secret"))
         Assert.Equal("mxintadm:secret", Decode64("bXhpbnRhZG06c2VjcmV0"))
         Assert.Equal("", Decode64("not base64!"))
+        Assert.Equal("Café", Decode64(Encode64("Café")))
 
         Assert.Equal("X", CALSARIX_Encryt_XOR("A"))
         Assert.Equal("Post Master", CALSARIX_Encryt_XOR(CALSARIX_Encryt_XOR("Post Master")))
