@@ -17,7 +17,7 @@ Module mRTB_XML
         Dim liLastClosing As Integer = -1
         Dim ltCurStr As String = ""
         Dim liQuoteStart As Integer = -1
-        Dim bLTString As Boolean = False
+        Dim bInString As Boolean = False
         Dim liFormatState As Integer = 0
         Dim liNodeStart As Integer = 0
         Dim liAttributeStart As Integer = 0
@@ -55,22 +55,22 @@ Module mRTB_XML
                 ltCurStr = ltRTB_Txt.Substring(liStartIdx + 1, liClosing - liStartIdx - 1)
 
                 ' handle tokens
-                bLTString = False
+                bInString = False
                 liQuoteStart = -1
                 liFormatState = 0
                 liNodeStart = 0
                 liAttributeStart = 0
-                For liCurQuotePos As Integer = 0 To ltCurStr.Length - 1
-                    ' bLTString is True between an opening and a closing double quote. On the
+                For liCurPos As Integer = 0 To ltCurStr.Length - 1
+                    ' bInString is True between an opening and a closing double quote. On the
                     ' closing quote, the text between the quotes is coloured as a string.
-                    If ltCurStr(liCurQuotePos) = """"c Then
-                        bLTString = Not bLTString
+                    If ltCurStr(liCurPos) = """"c Then
+                        bInString = Not bInString
                     End If
 
-                    If bLTString AndAlso ltCurStr(liCurQuotePos) = """"c Then
-                        liQuoteStart = liCurQuotePos
-                    ElseIf ltCurStr(liCurQuotePos) = """"c Then
-                        objRTB.Select(liQuoteStart + liStartIdx + 2, liCurQuotePos - liQuoteStart - 1)
+                    If bInString AndAlso ltCurStr(liCurPos) = """"c Then
+                        liQuoteStart = liCurPos
+                    ElseIf ltCurStr(liCurPos) = """"c Then
+                        objRTB.Select(liQuoteStart + liStartIdx + 2, liCurPos - liQuoteStart - 1)
                         objRTB.SelectionColor = objColour_HC_STRING
                     End If
 
@@ -79,36 +79,31 @@ Module mRTB_XML
                     ' value's closing quote before returning to 2.
                     Select Case liFormatState
                         Case 0 ' start
-                            If Not Char.IsWhiteSpace(ltCurStr, liCurQuotePos) Then
-                                liNodeStart = liCurQuotePos
+                            If Not Char.IsWhiteSpace(ltCurStr, liCurPos) Then
+                                liNodeStart = liCurPos
                                 liFormatState = 1
                             End If
-                            Exit Select
-                        Case 1 ' node start
-                            If Char.IsWhiteSpace(ltCurStr, liCurQuotePos) Then
-                                objRTB.Select(liNodeStart + liStartIdx + 1, liCurQuotePos - liNodeStart)
+                        Case 1 ' node name
+                            If Char.IsWhiteSpace(ltCurStr, liCurPos) Then
+                                objRTB.Select(liNodeStart + liStartIdx + 1, liCurPos - liNodeStart)
                                 objRTB.SelectionColor = objColour_HC_NODE
                                 liFormatState = 2
                             End If
-                            Exit Select
                         Case 2 ' attribute start
-                            If Not Char.IsWhiteSpace(ltCurStr, liCurQuotePos) Then
-                                liAttributeStart = liCurQuotePos
+                            If Not Char.IsWhiteSpace(ltCurStr, liCurPos) Then
+                                liAttributeStart = liCurPos
                                 liFormatState = 3
                             End If
-                            Exit Select
-                        Case 3 ' tag end
-                            If Char.IsWhiteSpace(ltCurStr, liCurQuotePos) OrElse ltCurStr(liCurQuotePos) = "="c Then
-                                objRTB.Select(liAttributeStart + liStartIdx + 1, liCurQuotePos - liAttributeStart)
+                        Case 3 ' attribute name
+                            If Char.IsWhiteSpace(ltCurStr, liCurPos) OrElse ltCurStr(liCurPos) = "="c Then
+                                objRTB.Select(liAttributeStart + liStartIdx + 1, liCurPos - liAttributeStart)
                                 objRTB.SelectionColor = objColour_HC_ATTRIBUTE
                                 liFormatState = 4
                             End If
-                            Exit Select
-                        Case 4 ' delimit attempt
-                            If ltCurStr(liCurQuotePos) = """"c AndAlso Not bLTString Then
+                        Case 4 ' attribute value
+                            If ltCurStr(liCurPos) = """"c AndAlso Not bInString Then
                                 liFormatState = 2
                             End If
-                            Exit Select
                     End Select
                     ' While still in state 1, e.g. "<Asset>" with no attributes, the whole tag
                     ' body is coloured as a node. Later states colour over parts of it.
