@@ -256,7 +256,7 @@ Public Class fMainMenu
                                     ' ltDBName was read before this point, so this click still
                                     ' posts to the URL as typed. The text box now shows URL + "/"
                                     ' + OS ID, so the next click takes the trimming branch above.
-                                    ' The change also fires txbPost_URL_TextChanged.
+                                    ' The change also fires txbDB_URL_TextChanged.
                                     If txbDB_URL.Text.EndsWith("/") = False Then
                                         txbDB_URL.Text = txbDB_URL.Text + "/"
                                     End If
@@ -359,8 +359,6 @@ Public Class fMainMenu
                                 ' A reply that starts with "ERROR:" is shown as it arrived,
                                 ' without reformatting or record counts.
                                 If ltResponse.StartsWith("ERROR:") Then
-                                    Dim ltColour As Color = Color.Red
-
                                     ltText = "Error"
 
                                     rtbResp_XML.Text = ltResponse
@@ -563,16 +561,16 @@ Public Class fMainMenu
         End Try
     End Sub
 
-    Private Sub txbPost_URL_TextChanged(sender As System.Object, e As System.EventArgs) Handles txbDB_URL.TextChanged
+    Private Sub txbDB_URL_TextChanged(sender As System.Object, e As System.EventArgs) Handles txbDB_URL.TextChanged
         If mbForm_Updating Then
         Else
-            Call CALSARIX_Set_txbPost_URL_TextChanged()
+            Call CALSARIX_Set_txbDB_URL_TextChanged()
         End If
     End Sub
     ''' <summary>
     ''' The Test Connection button is shown only while a URL is entered.
     ''' </summary>
-    Private Sub CALSARIX_Set_txbPost_URL_TextChanged()
+    Private Sub CALSARIX_Set_txbDB_URL_TextChanged()
         Call CALSARIX_Cmd_Post_Enable_Disable()
 
         'Use the Database Name to determine if the Test Button should be turned on
