@@ -17,16 +17,16 @@ Module mBase64
     End Function
 
     Public Function Decode64(ByVal ltInput_Text As String) As String
-        Dim ltASCII_Text As String = ""
+        Dim ltPlain_Text As String = ""
         Try
-            Dim ascii As Byte() = Convert.FromBase64String(ltInput_Text)
-            ltASCII_Text = System.Text.Encoding.UTF8.GetString(ascii)
+            Dim utf As Byte() = Convert.FromBase64String(ltInput_Text)
+            ltPlain_Text = System.Text.Encoding.UTF8.GetString(utf)
 
         Catch ex As Exception
 
         Finally
         End Try
-        Decode64 = ltASCII_Text
+        Decode64 = ltPlain_Text
     End Function
 
     ''' <summary>
@@ -37,7 +37,6 @@ Module mBase64
         Dim lchar As Char
         Dim lLength As Integer
         Dim loSB As New System.Text.StringBuilder(ltLK.Length)
-        Dim loInStr As New System.Text.StringBuilder(ltLK)
 
         'Loop for whole length.
         lLength = 0
@@ -45,7 +44,7 @@ Module mBase64
         Try
 
             For lLength = 0 To (ltLK.Length - 1)
-                lchar = loInStr(lLength) 'Character on actual position
+                lchar = ltLK(lLength) 'Character on actual position
                 lchar = Chr(Asc(lchar) Xor 25)
                 loSB.Append(lchar)
             Next
